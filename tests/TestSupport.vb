@@ -1,0 +1,52 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>What the tests share: a config.xml of their own and answers to modal windows.</summary>
+Friend Module TestSupport
+
+    ''' <summary>
+    ''' Writes a config.xml into a new folder and makes that the working directory, where
+    ''' Module1.LoadSettings reads it. Returns the folder.
+    ''' </summary>
+    Function UseConfig(Optional aspect As Boolean = True, Optional percent As Boolean = False, Optional thumb As Boolean = False) As String
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        IO.Directory.CreateDirectory(folder)
+        Dim config = <configuration>
+                         <fmask></fmask><tmask>_thumb</tmask>
+                         <fwidth>200</fwidth><fheight>150</fheight><twidth>160</twidth><theight>90</theight>
+                         <fwperc>50</fwperc><fhperc>25</fhperc><twperc>10</twperc><thperc>20</thperc>
+                         <aspect><%= aspect.ToString() %></aspect>
+                         <percent><%= percent.ToString() %></percent>
+                         <thumb><%= thumb.ToString() %></thumb>
+                     </configuration>
+        config.Save(IO.Path.Combine(folder, "config.xml"))
+        Environment.CurrentDirectory = folder
+        Return folder
+    End Function
+
+    ''' <summary>
+    ''' Starts a timer that hands each new modal window, in turn, to the next answer and records its
+    ''' title in seen; a window beyond the answers is closed. Dispose it after the click.
+    ''' </summary>
+    Function AnswerModals(seen As List(Of String), ParamArray answers() As Action(Of Form)) As Timer
+        Dim timer As New Timer With {.Interval = 100}
+        Dim answered As New List(Of Form)
+        AddHandler timer.Tick,
+            Sub()
+                For Each window As Form In Application.OpenForms
+                    If window.Modal AndAlso Not answered.Contains(window) Then
+                        answered.Add(window)
+                        seen.Add(window.Text)
+                        If answered.Count <= answers.Length Then answers(answered.Count - 1)(window) Else window.Close()
+                        Exit For
+                    End If
+                Next
+            End Sub
+        timer.Start()
+        Return timer
+    End Function
+
+    ''' <summary>Clicks the window's accept button: OK, Open, or Yes in a Yes/No box.</summary>
+    Sub Accept(window As Form)
+        window.AcceptButton.PerformClick()
+    End Sub
+End Module
