@@ -27,7 +27,7 @@ Public Class Form1
             Dim info As New System.IO.FileInfo(filenames(i))
             Dim size As Long = info.Length
             Dim img As System.Drawing.Image = System.Drawing.Image.FromFile(filenames(i))
-            Me.lv_open.Items.Add(System.IO.Path.GetFileName(filenames(i)) & "  rozlišení: " & img.Width & " x " & img.Height & "  velikost: " & size & " Kb")
+            Me.lv_open.Items.Add(System.IO.Path.GetFileName(filenames(i)) & "  rozlišení: " & img.Width & " x " & img.Height & "  velikost: " & size \ 1024 & " Kb")
             ' Releases the file lock taken by Image.FromFile so the file can be read or
             ' overwritten later.
             img.Dispose()

@@ -45,6 +45,33 @@ Friend Module TestSupport
         Return timer
     End Function
 
+    ''' <summary>Saves a JPG of that size, with a gradient, into folder and returns its path.</summary>
+    Function MakePhoto(folder As String, name As String, width As Integer, height As Integer) As String
+        Dim file As String = IO.Path.Combine(folder, name)
+        Using photo As New Bitmap(width, height), canvas As Graphics = Graphics.FromImage(photo),
+              paint As New Drawing2D.LinearGradientBrush(New Point(0, 0), New Point(width, height), Color.Navy, Color.Orange)
+            canvas.FillRectangle(paint, 0, 0, width, height)
+            photo.Save(file, Imaging.ImageFormat.Jpeg)
+        End Using
+        Return file
+    End Function
+
+    ''' <summary>
+    ''' An answer for the file dialog: its "File name:" box (the combo box with empty text) takes the
+    ''' quoted paths, then Open.
+    ''' </summary>
+    Function OpenFiles(ParamArray files() As String) As Action(Of Form)
+        Return Sub(window)
+                   Dim fileName As ComboBox = Descendants(window).OfType(Of ComboBox)().First(Function(box) box.Text = "")
+                   fileName.Text = String.Join(" ", files.Select(Function(file) """" & file & """"))
+                   Accept(window)
+               End Sub
+    End Function
+
+    Private Function Descendants(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(child) Descendants(child).Prepend(child))
+    End Function
+
     ''' <summary>Clicks the window's accept button: OK, Open, or Yes in a Yes/No box.</summary>
     Sub Accept(window As Form)
         window.AcceptButton.PerformClick()
