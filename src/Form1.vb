@@ -122,7 +122,7 @@ Public Class Form1
     Private Sub save_full(ByVal filename As String, ByVal savepath As String)
 
         'načtu zdrojový obrázek
-        Dim bmp As New Bitmap(path & "\" & filename)
+        Dim bmp As New Bitmap(System.IO.Path.Combine(path, filename))
         Dim objGraphics As Graphics
         Dim imgwidth As Integer = GetSettings("fwidth")
         Dim imgheight As Integer
@@ -171,7 +171,7 @@ Public Class Form1
         bmp.Dispose()
 
         'Uložím obrázek jako JPG
-        objBitmap.Save(savepath & "\" & filename.Substring(0, Len(filename) - 4) & GetSettings("fmask") & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+        objBitmap.Save(System.IO.Path.Combine(savepath, filename.Substring(0, Len(filename) - 4) & GetSettings("fmask") & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
         objBitmap.Dispose()
 
     End Sub
@@ -183,7 +183,7 @@ Public Class Form1
     Private Sub save_thumb(ByVal filename As String, ByVal savepath As String)
 
         'načtu zdrojový obrázek
-        Dim bmp As New Bitmap(path & "\" & filename)
+        Dim bmp As New Bitmap(System.IO.Path.Combine(path, filename))
         Dim objGraphics As Graphics
         Dim imgwidth As Integer = GetSettings("twidth")
         Dim imgheight As Integer
@@ -223,7 +223,7 @@ Public Class Form1
         bmp.Dispose()
 
         'Uložím obrázek jako JPG
-        objBitmap.Save(savepath & "\" & filename.Substring(0, Len(filename) - 4) & GetSettings("tmask") & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+        objBitmap.Save(System.IO.Path.Combine(savepath, filename.Substring(0, Len(filename) - 4) & GetSettings("tmask") & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
         objBitmap.Dispose()
 
     End Sub

@@ -1,6 +1,6 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-''' <summary>What the tests share: a config.xml of their own and answers to modal windows.</summary>
+''' <summary>What the tests share: a config.xml of their own, photos, and answers to modal windows.</summary>
 Friend Module TestSupport
 
     ''' <summary>
@@ -30,16 +30,19 @@ Friend Module TestSupport
     Function AnswerModals(seen As List(Of String), ParamArray answers() As Action(Of Form)) As Timer
         Dim timer As New Timer With {.Interval = 100}
         Dim answered As New List(Of Form)
+        Dim waited As Integer
         AddHandler timer.Tick,
             Sub()
-                For Each window As Form In Application.OpenForms
-                    If window.Modal AndAlso Not answered.Contains(window) Then
-                        answered.Add(window)
-                        seen.Add(window.Text)
-                        If answered.Count <= answers.Length Then answers(answered.Count - 1)(window) Else window.Close()
-                        Exit For
-                    End If
-                Next
+                Dim window As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(open) open.Modal AndAlso Not answered.Contains(open))
+                If window Is Nothing Then Return
+                ' Mono's file dialog makes its thumbnails on another thread, and closing it before
+                ' they are done can deadlock: each window is answered after half a second.
+                waited += 1
+                If waited < 5 Then Return
+                waited = 0
+                answered.Add(window)
+                seen.Add(window.Text)
+                If answered.Count <= answers.Length Then answers(answered.Count - 1)(window) Else window.Close()
             End Sub
         timer.Start()
         Return timer
@@ -64,6 +67,22 @@ Friend Module TestSupport
         Return Sub(window)
                    Dim fileName As ComboBox = Descendants(window).OfType(Of ComboBox)().First(Function(box) box.Text = "")
                    fileName.Text = String.Join(" ", files.Select(Function(file) """" & file & """"))
+                   Accept(window)
+               End Sub
+    End Function
+
+    ''' <summary>
+    ''' An answer for the folder browser: opens its tree down to folder (each node's Tag is its path),
+    ''' selects it, then OK.
+    ''' </summary>
+    Function PickFolder(folder As String) As Action(Of Form)
+        Return Sub(window)
+                   Dim node As TreeNode = Descendants(window).OfType(Of TreeView)().First().Nodes(0)
+                   Do Until node.Tag.ToString() = folder
+                       node.Expand()
+                       node = node.Nodes.Cast(Of TreeNode)().First(Function(child) (folder & "/").StartsWith(child.Tag.ToString().TrimEnd("/"c) & "/"))
+                   Loop
+                   node.TreeView.SelectedNode = node
                    Accept(window)
                End Sub
     End Function
