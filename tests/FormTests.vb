@@ -1,5 +1,14 @@
 Public Class FormTests
 
+    ''' <summary>The four size boxes: full width, full height, thumbnail width, thumbnail height.</summary>
+    Private Function Boxes(main As Form1) As String()
+        Return {main.txt_fwidth.Text, main.txt_fheight.Text, main.txt_twidth.Text, main.txt_theight.Text}
+    End Function
+
+    Private Function Units(main As Form1) As String()
+        Return {main.lbl_unit1.Text, main.lbl_unit2.Text, main.lbl_unit3.Text, main.lbl_unit4.Text}
+    End Function
+
     <Fact>
     Sub Start_ShowsTheValuesOfConfig()
         UseConfig(aspect:=False, thumb:=True)
@@ -8,9 +17,9 @@ Public Class FormTests
             Assert.False(main.chck_aspect.Checked)
             Assert.False(main.chck_perc.Checked)
             Assert.True(main.Chck_FullOnly.Checked)
-            Assert.Equal({"200", "150", "160", "90"}, {main.txt_fwidth.Text, main.txt_fheight.Text, main.txt_twidth.Text, main.txt_theight.Text})
+            Assert.Equal({"200", "150", "160", "90"}, Boxes(main))
             Assert.True(main.txt_fheight.Enabled)
-            Assert.Equal({"px", "px", "px", "px"}, {main.lbl_unit1.Text, main.lbl_unit2.Text, main.lbl_unit3.Text, main.lbl_unit4.Text})
+            Assert.Equal({"px", "px", "px", "px"}, Units(main))
         End Using
     End Sub
 
@@ -19,21 +28,21 @@ Public Class FormTests
         UseConfig(aspect:=True)
         Using main As New Form1()
             main.Show()
-            Assert.Equal({"200", "auto", "160", "auto"}, {main.txt_fwidth.Text, main.txt_fheight.Text, main.txt_twidth.Text, main.txt_theight.Text})
+            Assert.Equal({"200", "auto", "160", "auto"}, Boxes(main))
             Assert.False(main.txt_theight.Enabled)
 
             main.chck_perc.Checked = True
             Assert.False(main.chck_aspect.Checked)
             Assert.False(main.chck_aspect.Enabled)
-            Assert.Equal({"50", "25", "10", "20"}, {main.txt_fwidth.Text, main.txt_fheight.Text, main.txt_twidth.Text, main.txt_theight.Text})
+            Assert.Equal({"50", "25", "10", "20"}, Boxes(main))
             Assert.True(main.txt_fheight.Enabled)
-            Assert.Equal({"%", "%", "%", "%"}, {main.lbl_unit1.Text, main.lbl_unit2.Text, main.lbl_unit3.Text, main.lbl_unit4.Text})
+            Assert.Equal({"%", "%", "%", "%"}, Units(main))
 
             main.chck_perc.Checked = False
             Assert.True(main.chck_aspect.Checked)
             Assert.True(main.chck_aspect.Enabled)
-            Assert.Equal({"200", "auto", "160", "auto"}, {main.txt_fwidth.Text, main.txt_fheight.Text, main.txt_twidth.Text, main.txt_theight.Text})
-            Assert.Equal({"px", "px", "px", "px"}, {main.lbl_unit1.Text, main.lbl_unit2.Text, main.lbl_unit3.Text, main.lbl_unit4.Text})
+            Assert.Equal({"200", "auto", "160", "auto"}, Boxes(main))
+            Assert.Equal({"px", "px", "px", "px"}, Units(main))
         End Using
     End Sub
 
