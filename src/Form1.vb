@@ -14,6 +14,7 @@ Public Class Form1
         Dim dlg_result As DialogResult = dlg.ShowDialog()
         If dlg_result = System.Windows.Forms.DialogResult.OK Then
             filenames = dlg.FileNames
+            Me.lv_open.Items.Clear()
             ' The source folder is taken from the first file and is reused for the overwrite check
             ' and for loading.
             path = System.IO.Path.GetDirectoryName(filenames(0))

@@ -26,7 +26,7 @@ Module Module1
 
 
     Sub logErase(ByVal filename As String)
-        Dim sPath As String = System.Environment.CurrentDirectory
+        Dim sPath As String = AppDomain.CurrentDomain.BaseDirectory
         ' Opening with append False truncates the file to empty.
         Dim sw As IO.StreamWriter = New IO.StreamWriter(sPath & "\" & filename, False)
 

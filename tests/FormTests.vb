@@ -105,4 +105,16 @@ Public Class FormTests
         window.btn_close.PerformClick()
         Assert.True(window.IsDisposed)
     End Sub
+
+    <Fact>
+    Sub LogErase_EmptiesTheLogThatLogwAppendsTo_WhenStartedElsewhere()
+        UseConfig()
+        Dim name As String = IO.Path.GetRandomFileName()
+        Dim log As String = AppDomain.CurrentDomain.BaseDirectory & "\" & name
+        Module1.logw("old", name)
+        Module1.logErase(name)
+        Module1.logw("new", name)
+        Assert.Equal({"new"}, IO.File.ReadAllLines(log))
+        IO.File.Delete(log)
+    End Sub
 End Class
